@@ -28,9 +28,9 @@ Public Class EMR_PatientLogDetails
     End Property
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim Gen As New GenFunction
+        Gen.CheckSession()
         If Not IsPostBack Then
-            Dim Gen As New GenFunction
-            Gen.CheckSession()
             Dim BLL As New PatientLogBLL
             Dim BO As New PatientLogDto
             Dim LogType As String

@@ -78,5 +78,9 @@ Public Class PatientLogDetailsTests
         Assert.Equal(HttpStatusCode.Found, response.StatusCode)
         Assert.Equal("/Login.aspx", response.Headers.Location.OriginalString)
         Assert.DoesNotContain("T1", response.Content.ReadAsStringAsync().Result)
+        ' The session has ended by the time a log type is clicked.
+        Dim clicked = ClickLogType(client, SignedIn().GetStringAsync(PageUrl).Result, "All")
+        Assert.Contains("/Login.aspx", clicked)
+        Assert.DoesNotContain("T1 ", clicked)
     End Sub
 End Class
