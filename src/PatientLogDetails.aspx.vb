@@ -32,30 +32,25 @@ Public Class EMR_PatientLogDetails
         Gen.CheckSession()
         If Not IsPostBack Then
             Dim BLL As New PatientLogBLL
-            Dim BO As New PatientLogDto
-            Dim LogType As String
-            LogType = ""
-            Dim dt As DataTable = New DataTable
-            dt = BLL.LoadPatientLog(Request.Item("PT_NO"), "")
+            Dim dt As DataTable = BLL.LoadPatientLog(Request.Item("PT_NO"), "")
             rptLogType.DataSource = dt
             rptLogType.DataBind()
 
-            LoadPatientlogDetails(LogType)
+            LoadPatientlogDetails("")
 
         End If
     End Sub
 
     Private Function LoadPatientlogDetails(ByVal LogType As String) As Boolean
-        Dim dt As DataTable = New DataTable
         Dim Gen As New GenFunction
         Dim BLL As New PatientLogBLL
         If LogType = "All" Then LogType = ""
 
-        dt = BLL.LoadPatientLogDetails(Request.Item("PT_NO"), LogType)
+        Dim dt As DataTable = BLL.LoadPatientLogDetails(Request.Item("PT_NO"), LogType)
         rptPatientLOgDet.DataSource = dt
         rptPatientLOgDet.DataBind()
         Gen.RunScript(Me, "SetDatatable();", True)
-        Return 1
+        Return True
     End Function
 
     Protected Sub btLogType_ServerClick(sender As Object, e As EventArgs) Handles btLogType.Click
