@@ -36,12 +36,12 @@ Public Class EMR_PatientLogDetails
             rptLogType.DataSource = dt
             rptLogType.DataBind()
 
-            LoadPatientlogDetails("")
+            LoadPatientLogDetails("")
 
         End If
     End Sub
 
-    Private Function LoadPatientlogDetails(ByVal LogType As String) As Boolean
+    Private Function LoadPatientLogDetails(ByVal LogType As String) As Boolean
         Dim Gen As New GenFunction
         Dim BLL As New PatientLogBLL
         If LogType = "All" Then LogType = ""
@@ -53,7 +53,7 @@ Public Class EMR_PatientLogDetails
         Return True
     End Function
 
-    Protected Sub btLogType_ServerClick(sender As Object, e As EventArgs) Handles btLogType.Click
-        LoadPatientlogDetails(Me.hidLogType.Value.Trim())
+    Protected Sub btLogType_Click(sender As Object, e As EventArgs) Handles btLogType.Click
+        LoadPatientLogDetails(Me.hidLogType.Value.Trim())
     End Sub
 End Class
